@@ -369,10 +369,10 @@ Partial Class controles_samm7_menuM
             lbl_cantidadRecorConR.Attributes.Add("onClick", "window.open('../../forms/doc/" + l_str_page + ".aspx?id_usuarioOriginal=" + l_int_idUsuario.ToString + "&cerrada=0');")
         End If
 
-        lbl_cantidadRecorVencido.Attributes.Add("style", "text-decoration: underline; cursor:pointer; cursor: hand;")
-        lbl_cantidadRecorTotales.Attributes.Add("style", "text-decoration: underline; cursor:pointer; cursor: hand;")
-        lbl_cantidadRecorSinR.Attributes.Add("style", "text-decoration: underline; cursor:pointer; cursor: hand;")
-        lbl_cantidadRecorConR.Attributes.Add("style", "text-decoration: underline; cursor:pointer; cursor: hand;")
+        lbl_cantidadRecorVencido.Attributes.Add("style", "text-decoration: underline; cursor:pointer;")
+        lbl_cantidadRecorTotales.Attributes.Add("style", "text-decoration: underline; cursor:pointer;")
+        lbl_cantidadRecorSinR.Attributes.Add("style", "text-decoration: underline; cursor:pointer;")
+        lbl_cantidadRecorConR.Attributes.Add("style", "text-decoration: underline; cursor:pointer;")
 
     End Sub
 End Class

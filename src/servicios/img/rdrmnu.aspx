@@ -1,0 +1,1 @@
+<%@ Page AutoEventWireup="false" Inherits="samm_controles.servicios_img_rdrmnu" %>
