@@ -18,7 +18,7 @@ runuser -u postgres -- psql -qtAc "select 1 from pg_database where datname='samm
 PGPASSWORD=samm psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U samm -d samm -f "$root/db/samm.sql"
 
 pkill -f fastcgi-mono-server4 || true
-[ -f "$run/nginx.pid" ] && nginx -c "$run/nginx.conf" -s stop 2>/dev/null || true
+pkill -f "/.run/nginx.conf" || true
 cat > "$run/nginx.conf" <<CONF
 pid $run/nginx.pid;
 error_log $run/nginx-error.log;

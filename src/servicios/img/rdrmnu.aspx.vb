@@ -2,7 +2,7 @@
 ''' El destino de los enlaces del menú (?rdr=url&amp;func=nombre&amp;col=color): guarda el elemento
 ''' en los menús recientes de la sesión y redirige a su url.
 ''' </summary>
-Partial Class servicios_img_rdrmnu
+Partial Public Class servicios_img_rdrmnu
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
