@@ -19,6 +19,7 @@ PGPASSWORD=samm psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U samm -d samm -f "$roo
 
 pkill -f fastcgi-mono-server4 || true
 pkill -f "/.run/nginx.conf" || true
+while pgrep -f "fastcgi-mono-server4|/.run/nginx.conf" >/dev/null; do sleep 1; done
 cat > "$run/nginx.conf" <<CONF
 pid $run/nginx.pid;
 error_log $run/nginx-error.log;
