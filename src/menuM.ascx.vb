@@ -128,18 +128,18 @@ Partial Class controles_samm7_menuM
 
         ''--------------Recorrer arreglo para insertar permisos -------------------
 
-        Dim l_dt_permiso As DataView
+        Dim l_dtv_permiso As DataView
 
         ' The super-administrator profile keeps the stored active values and the 'gui' commands;
         ' every other profile has both recalculated.
         If l_obj_usuario.a_int_id_perfil <> samm_logica.Aplicacion.f_int_idPerfilSuperAdministrador Then
-            l_dt_permiso = New DataView(capadatos.samm_datos.seg_perfil_funcionalidad.f_dttseg_perfil_funcionalidades("active=1 and id_perfil=" + l_obj_usuario.a_int_id_perfil.ToString, "", "id_funcionalidad", ""))
+            l_dtv_permiso = New DataView(capadatos.samm_datos.seg_perfil_funcionalidad.f_dttseg_perfil_funcionalidades("active=1 and id_perfil=" + l_obj_usuario.a_int_id_perfil.ToString, "", "id_funcionalidad", ""))
 
             For Each OItem As DataRow In a_dtt_menu.Rows
                 ' The stored active value is overwritten: an item is active only when the profile
                 ' has an active permission row for its id.
-                l_dt_permiso.RowFilter = "id_funcionalidad=" & OItem("id")
-                OItem("active") = l_dt_permiso.Count > 0
+                l_dtv_permiso.RowFilter = "id_funcionalidad=" & OItem("id")
+                OItem("active") = l_dtv_permiso.Count > 0
             Next
             ' ToTable copies the rows after their flags were set, so this statement must stay
             ' after the loop.
