@@ -88,15 +88,11 @@ Partial Class controles_samm7_menuM
                     ' non-numeric one throws.
                     ScriptManager.RegisterStartupScript(upl_recordatorio, GetType(Page), "recordatorio", "idtitulo='" + l_page.popup.FindControl("lbl_tituloPopup").ClientID + "';  mensaje='" + samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas_doc", "proximoVencer") + " ';hdd='" + l_page.popup.FindControl("hdd_estadoPop").ClientID + "';pagina=" + CInt(Request.Form("__VIEWSTATE_INDEX_KEY")).ToString + ";", True)
                 End If
-                l_page = Nothing
             Else
                 ' On postbacks only pagina is refreshed; the popup variables set on the first
                 ' request are left as they are.
                 ScriptManager.RegisterStartupScript(upl_recordatorio, GetType(Page), "keysPagina", "pagina=" + CInt(Request.Form("__VIEWSTATE_INDEX_KEY")).ToString + ";", True)
-                Dim l_pagina As samm_web.FormularioASPX
-                l_pagina = CType(Page, samm_web.FormularioASPX)
-                l_pagina.s_paginaComentario(CType(Request.Form("__VIEWSTATE_INDEX_KEY"), Integer))
-                l_pagina = Nothing
+                CType(Page, samm_web.FormularioASPX).s_paginaComentario(CType(Request.Form("__VIEWSTATE_INDEX_KEY"), Integer))
             End If
         Else
             ' With reminders disabled the result is the same as having zero overdue follow-ups.
@@ -282,8 +278,6 @@ Partial Class controles_samm7_menuM
         '------------------------------------------------------------------
 
         '----------------- Opcion de seguimientos --------------------
-        l_str_opcionRecientes = ""
-
         l_str_opcionRecientes = samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas", "seguimientos")
 
         ' When the lookup returns the literal text "etiquetas.seguimientos", the follow-ups entry
@@ -302,13 +296,9 @@ Partial Class controles_samm7_menuM
             l_str_menu = l_str_menu & ("<a class='menu_link' href='" & l_row("url") & "'>" & l_row("nombre") & "</a></li>")
         Next
 
-        Dim l_str_itemCarga As String
-
         ' Home, reports, follow-ups and the recent items are all placed under a single top-level
         ' "menuRecientes" entry.
-        l_str_itemCarga = "<li style=""border-right-style:solid;border-left-style:solid;""  onmouseout=""f_cambiocolorPriLin(this,'transparent')""  onmouseover=""f_cambiocolorPriLin(this,'" + samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas", "colorMenuRecientes") + "')"">" + samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas", "menuRecientes") + "<ul>" + l_str_menu + "</ul></li>"
-
-        Return l_str_itemCarga
+        Return "<li style=""border-right-style:solid;border-left-style:solid;""  onmouseout=""f_cambiocolorPriLin(this,'transparent')""  onmouseover=""f_cambiocolorPriLin(this,'" + samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas", "colorMenuRecientes") + "')"">" + samm_web.web.f_str_textoDesdeArchivoRecurso("res_etiquetas", "menuRecientes") + "<ul>" + l_str_menu + "</ul></li>"
     End Function
 
     Private Sub s_activarPopup(ByVal p_str_control As String, ByVal p_str_titulo As String, ByVal p_str_parametro As String)
@@ -321,8 +311,6 @@ Partial Class controles_samm7_menuM
         l_page.popup.a_str_parametro = p_str_parametro
         l_page.popup.a_bol_mostrarSAMM = True
         l_page.popup.a_bol_visible = True
-
-        l_page = Nothing
     End Sub
 
 
